@@ -51,7 +51,6 @@ Partial Class FormLink
         resources.ApplyResources(Me.ButLink, "ButLink")
         Me.ButLink.BackgroundImage = Nothing
         Me.ButLink.Font = Nothing
-        Me.ButLink.ForeColor = System.Drawing.SystemColors.Control
         Me.ButLink.ImageList = Me.ImageIcons
         Me.ButLink.Name = "ButLink"
         '

@@ -390,7 +390,7 @@ Public Class OBJBView
             Dim tmpUtil As CLMUtil = New CLMUtil
             Dim buf As String = m_blogname
             buf = tmpUtil.ValidateNameForFTP(buf, "")
-            str += buf + ","
+            str += """" + buf + ""","
         End If
 
         m_kernel.FindColorInPalette(m_color_bkc_item, ret, r, g, b, a, -1)

@@ -201,7 +201,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButDeleteArticle, "ButDeleteArticle")
     Me.ButDeleteArticle.BackgroundImage = Nothing
     Me.ButDeleteArticle.Font = Nothing
-    Me.ButDeleteArticle.ForeColor = System.Drawing.SystemColors.Control
     Me.ButDeleteArticle.ImageList = Me.ImageUtilList
     Me.ButDeleteArticle.Name = "ButDeleteArticle"
     Me.ToolTip1.SetToolTip(Me.ButDeleteArticle, resources.GetString("ButDeleteArticle.ToolTip"))
@@ -229,7 +228,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButAddArticle, "ButAddArticle")
     Me.ButAddArticle.BackgroundImage = Nothing
     Me.ButAddArticle.Font = Nothing
-    Me.ButAddArticle.ForeColor = System.Drawing.SystemColors.Control
     Me.ButAddArticle.ImageList = Me.ImageUtilList
     Me.ButAddArticle.Name = "ButAddArticle"
     Me.ToolTip1.SetToolTip(Me.ButAddArticle, resources.GetString("ButAddArticle.ToolTip"))
@@ -342,7 +340,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButNewPage, "ButNewPage")
     Me.ButNewPage.BackgroundImage = Nothing
     Me.ButNewPage.Font = Nothing
-    Me.ButNewPage.ForeColor = System.Drawing.SystemColors.Control
     Me.ButNewPage.ImageList = Me.ImageUtilList
     Me.ButNewPage.Name = "ButNewPage"
     Me.ToolTip1.SetToolTip(Me.ButNewPage, resources.GetString("ButNewPage.ToolTip"))
@@ -388,7 +385,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButItemLink, "ButItemLink")
     Me.ButItemLink.BackgroundImage = Nothing
     Me.ButItemLink.Font = Nothing
-    Me.ButItemLink.ForeColor = System.Drawing.SystemColors.Control
     Me.ButItemLink.ImageList = Me.ImageUtilList
     Me.ButItemLink.Name = "ButItemLink"
     Me.ToolTip1.SetToolTip(Me.ButItemLink, resources.GetString("ButItemLink.ToolTip"))
@@ -514,7 +510,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButLink, "ButLink")
     Me.ButLink.BackgroundImage = Nothing
     Me.ButLink.Font = Nothing
-    Me.ButLink.ForeColor = System.Drawing.SystemColors.Control
     Me.ButLink.ImageList = Me.ImageIcons
     Me.ButLink.Name = "ButLink"
     Me.ToolTip1.SetToolTip(Me.ButLink, resources.GetString("ButLink.ToolTip"))
@@ -557,7 +552,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButUnderline, "ButUnderline")
     Me.ButUnderline.BackgroundImage = Nothing
     Me.ButUnderline.Font = Nothing
-    Me.ButUnderline.ForeColor = System.Drawing.SystemColors.Control
     Me.ButUnderline.ImageList = Me.ImageIcons
     Me.ButUnderline.Name = "ButUnderline"
     Me.ToolTip1.SetToolTip(Me.ButUnderline, resources.GetString("ButUnderline.ToolTip"))
@@ -569,7 +563,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButItalic, "ButItalic")
     Me.ButItalic.BackgroundImage = Nothing
     Me.ButItalic.Font = Nothing
-    Me.ButItalic.ForeColor = System.Drawing.SystemColors.Control
     Me.ButItalic.ImageList = Me.ImageIcons
     Me.ButItalic.Name = "ButItalic"
     Me.ToolTip1.SetToolTip(Me.ButItalic, resources.GetString("ButItalic.ToolTip"))
@@ -581,7 +574,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButBold, "ButBold")
     Me.ButBold.BackgroundImage = Nothing
     Me.ButBold.Font = Nothing
-    Me.ButBold.ForeColor = System.Drawing.SystemColors.Control
     Me.ButBold.ImageList = Me.ImageIcons
     Me.ButBold.Name = "ButBold"
     Me.ToolTip1.SetToolTip(Me.ButBold, resources.GetString("ButBold.ToolTip"))
@@ -661,7 +653,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButItemThumbnail, "ButItemThumbnail")
     Me.ButItemThumbnail.BackgroundImage = Nothing
     Me.ButItemThumbnail.Font = Nothing
-    Me.ButItemThumbnail.ForeColor = System.Drawing.SystemColors.Control
     Me.ButItemThumbnail.ImageList = Me.ImageUtilList
     Me.ButItemThumbnail.Name = "ButItemThumbnail"
     Me.ToolTip1.SetToolTip(Me.ButItemThumbnail, resources.GetString("ButItemThumbnail.ToolTip"))
@@ -775,7 +766,6 @@ Partial Class TabBlogViewerElement
     resources.ApplyResources(Me.ButRSSImageURL, "ButRSSImageURL")
     Me.ButRSSImageURL.BackgroundImage = Nothing
     Me.ButRSSImageURL.Font = Nothing
-    Me.ButRSSImageURL.ForeColor = System.Drawing.SystemColors.Control
     Me.ButRSSImageURL.ImageList = Me.ImageUtilList
     Me.ButRSSImageURL.Name = "ButRSSImageURL"
     Me.ToolTip1.SetToolTip(Me.ButRSSImageURL, resources.GetString("ButRSSImageURL.ToolTip"))

@@ -3,9 +3,6 @@ Imports System.Xml
 Partial Public Class TabBlogViewerElement
     Inherits System.Windows.Forms.UserControl
 
-    Public Property m_filename As String
-    Private Property m_modified As String
-
 #Region "Utilitaire"
 
     ''' <summary>

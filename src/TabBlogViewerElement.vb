@@ -65,10 +65,9 @@ Partial Public Class TabBlogViewerElement
     ''' </summary>
     Public Sub New(ByVal objmanage As OBJBView, ByVal obj As CLMObject)
         'Init TE
-        Dim gTE As New Guid("50E31051-32FD-498F-8FAC-2977C9F30E06")
-        ' The text editor is a COM class created from its CLSID at run time. If that class is not
-        ' registered on the machine, the constructor fails here, before any control is built.
-        m_te = System.Activator.CreateInstance(Marshal.GetTypeFromCLSID(gTE))
+        ' The text editor is the host's class TEWrapper.CLMTE (CLSID 50E31051-32FD-498F-8FAC-2977C9F30E06),
+        ' created directly: there is no COM class registry to look it up in.
+        m_te = New TEWrapper.CLMTE()
 
         m_blogviewer = objmanage
         m_objwrp = obj
