@@ -355,6 +355,8 @@ Public Class OBJBView
     Function GetGenerateRSSInBlog() As Boolean
         Try
             Dim BlogInfo As New FileInfo(m_kernel.WebPath & m_blogname & ".blog")
+            ' FileOpen in Binary mode would create a missing file, which then shows as a blog.
+            If Not BlogInfo.Exists Then Return False
             Dim fileNumber As Integer = FreeFile()
             FileOpen(fileNumber, m_kernel.WebPath & m_blogname & ".blog", OpenMode.Binary, OpenAccess.Read, OpenShare.LockWrite)
             ' Reads the whole file as one string by using its length on disk.
