@@ -25,19 +25,19 @@ Partial Public Class TabBlogViewerElement
 
     Private Sub InsertNodeInTreview(ByRef treeview As TreeView, nodetoinsert As TreeNode)
         Dim i As Integer, j As Integer
-        ' Node text carries a year in characters 1-2 and a week in characters 4-7. Non-numeric
-        ' text makes CInt throw.
-        Dim year As Integer = CInt(Mid(nodetoinsert.Text, 1, 2))
-        Dim curweek As Integer
-        Dim week As Integer = CInt(Mid(nodetoinsert.Text, 4, 4))
+        ' Node text is "MM yyyy": the month in characters 1-2 and the year in characters 4-7.
+        ' Non-numeric text makes CInt throw.
+        Dim month As Integer = CInt(Mid(nodetoinsert.Text, 1, 2))
+        Dim curyear As Integer
+        Dim year As Integer = CInt(Mid(nodetoinsert.Text, 4, 4))
         i = 0
         Dim tmp As TreeNode
         For Each tmp In treeview.Nodes
             j = CInt(Mid(tmp.Text, 1, 2))
-            curweek = CInt(Mid(tmp.Text, 4, 4))
-            ' The node goes before the first node with an older year and a week not above its own.
+            curyear = CInt(Mid(tmp.Text, 4, 4))
+            ' The node goes before the first older month, so the newest month comes first.
             ' Otherwise it is appended.
-            If week >= curweek And year > j Then
+            If year > curyear Or (year = curyear And month > j) Then
                 treeview.Nodes.Insert(i, nodetoinsert)
                 Exit Sub
             End If

@@ -30,10 +30,17 @@ Public Class Site
         Return File.ReadAllText(FilePath(name))
     End Function
 
-    ''' <summary>The editing tab as OBJBView.ShowTabElement builds it, its timer stopped.</summary>
+    ''' <summary>The editing tab as OBJBView.ShowTabElement builds it, shown in a window as the
+    ''' example shows it, its timer stopped.</summary>
+    Private Window As Form
     Public Function Tab() As TabBlogViewerElement
         Dim page As New TabPage
         View.ShowTabElement(page)
+        Dim tabs As New TabControl With {.Dock = DockStyle.Fill}
+        tabs.TabPages.Add(page)
+        Window = New Form With {.ClientSize = New Size(480, 680)}
+        Window.Controls.Add(tabs)
+        Window.Show()
         Dim t As TabBlogViewerElement = CType(page.Controls(0), TabBlogViewerElement)
         CType(Member(t, "Timer1"), Timer).Stop()
         Return t
@@ -49,28 +56,35 @@ Public Class Site
 
     ''' <summary>Calls a private handler or method of the control.</summary>
     Public Shared Function Run(ByVal target As Object, ByVal name As String, ParamArray args() As Object) As Object
-        If args.Length = 0 Then args = {Nothing, EventArgs.Empty}
-        Return target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, args)
+        Dim method = target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+        If args.Length = 0 AndAlso method.GetParameters().Length = 2 Then args = {Nothing, EventArgs.Empty}
+        Return method.Invoke(target, args)
     End Function
 
-    ''' <summary>Answers the next modal prompt with result; Prompts counts those answered.</summary>
+    ''' <summary>Answers the next modal prompt with result, after filling it in; Prompts counts
+    ''' those answered.</summary>
     Public Prompts As Integer
-    Public Sub Answer(ByVal result As DialogResult)
-        Dim clock As New Timer With {.Interval = 50}
-        AddHandler clock.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms
-                                       If f.Modal Then
-                                           clock.Stop()
-                                           Prompts += 1
-                                           f.DialogResult = result
-                                           Return
-                                       End If
-                                   Next
-                               End Sub
-        clock.Start()
+    Private Pending As New Timer With {.Interval = 50}
+    Public Sub Answer(ByVal result As DialogResult, Optional ByVal fill As Action(Of Form) = Nothing)
+        Pending.Dispose()
+        Pending = New Timer With {.Interval = 50}
+        AddHandler Pending.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms
+                                         If f.Modal Then
+                                             Pending.Stop()
+                                             Prompts += 1
+                                             If fill IsNot Nothing Then fill(f)
+                                             f.DialogResult = result
+                                             Return
+                                         End If
+                                     Next
+                                 End Sub
+        Pending.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Pending.Dispose()
+        If Window IsNot Nothing Then Window.Dispose()
         View.Destroy()
         Directory.Delete(Folder, True)
     End Sub
