@@ -600,7 +600,7 @@ Partial Public Class TabBlogViewerElement
         filename = lmutil.ValidateNameForFTP("", filename)
 
         Dim filenametarget As New FileInfo(m_filename)
-        Dim imagetarget As String = filenametarget.DirectoryName & "\" & filename
+        Dim imagetarget As String = Path.Combine(filenametarget.DirectoryName, filename)
 
         'verify if the file is copied, only if it is not already copied
         If (pathimage.ToLower <> imagetarget.ToLower) Then
@@ -711,7 +711,7 @@ Partial Public Class TabBlogViewerElement
         filename = lmutil.ValidateNameForFTP("", filename)
 
         Dim filenametarget As New FileInfo(m_filename)
-        Dim imagetarget As String = filenametarget.DirectoryName & "\" & filename
+        Dim imagetarget As String = Path.Combine(filenametarget.DirectoryName, filename)
 
         'verify the image is not already choose
         If (pathimage.ToLower <> imagetarget.ToLower) Then

@@ -87,6 +87,9 @@ Partial Public Class TabBlogViewerElement
             ComboBlog.Items.Add(name)
         Next
         ComboBlog.EndUpdate()
+        ' As in the constructor: articles need at least one blog file.
+        ButAddArticle.Enabled = ComboBlog.Items.Count > 0
+        ButDeleteArticle.Enabled = ButAddArticle.Enabled
 
         ' If the index changes, this raises SelectedIndexChanged and runs the switch logic again.
         ComboBlog.SelectedItem = m_blogviewer.m_blogname

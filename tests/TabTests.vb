@@ -65,8 +65,11 @@ Public Class TabTests
     Public Sub NewBlogWithoutOpenBlogIsWrittenWithDefaultsAndLoaded()
         Using site As New Site
             Dim tab = site.Tab()
+            Assert.False(Site.Find(Of Button)(tab, "ButAddArticle").Enabled)
             Site.Run(tab, "ButNew_Click")
             Assert.Equal("blog", site.View.m_blogname)
+            Site.Run(tab, "Timer1_Tick")
+            Assert.True(Site.Find(Of Button)(tab, "ButAddArticle").Enabled)
             Dim doc As New XmlDocument
             doc.Load(site.FilePath("blog.blog"))
             Assert.Equal("10", doc.SelectSingleNode("/rss_feed/MaxEntries").InnerText)
