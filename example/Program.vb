@@ -12,7 +12,7 @@ Module Program
     Private Preview As New Panel With {.Dock = DockStyle.Left, .BackColor = Color.White}
     Private Thumbnail As New PictureBox With {.Size = New Size(48, 48), .Dock = DockStyle.Top}
     Private Grid As New PropertyGrid With {.Dock = DockStyle.Fill}
-    Private MainForm As New Form With {.ClientSize = New Size(1000, 700)}
+    Private MainForm As New HostForm With {.ClientSize = New Size(1000, 700)}
     Private ElementPage As New TabPage("Blog viewer")
 
     Sub Main(ByVal args() As String)
@@ -80,6 +80,10 @@ Module Program
     End Sub
 
     Private Sub OpenSettings()
+        If Not File.Exists(Path.Combine(Site, "BlogViewer1.element")) Then
+            MessageBox.Show("No settings have been saved yet.")
+            Return
+        End If
         Dim fio As New KernFileIO.KernFileIO(Path.Combine(Site, "BlogViewer1.element"), False)
         If Not View.Load(fio) Then MessageBox.Show("The settings could not be read.")
         fio.Close()
@@ -95,6 +99,16 @@ Module Program
         View.ExportToDHTML(fio, View.ObjectName, """" & View.ObjectName & """,10,10," & w & "," & h & ",1,1")
         fio.Close()
     End Sub
+
+    ' Closing a window under Mono validates every child control; Windows Forms on .NET, which the
+    ' host runs on, validates only the active one. An empty field on a hidden page must not stop it.
+    Private Class HostForm
+        Inherits Form
+
+        Public Overrides Function ValidateChildren() As Boolean
+            Return Validate()
+        End Function
+    End Class
 
     Private Sub Duplicate()
         Dim copy As New OBJBView
