@@ -1,22 +1,16 @@
 ' Stand-in for the host program's resource library (LMUtilRes10): an image file, the tool class and
 ' the separator line control.
 Imports System.Drawing.Imaging
-Imports System.IO
 
 Namespace LMUtilRes10
 
-    ''' <summary>An image file; Active is False when it cannot be read. GDI+ takes no "\" paths
-    ''' outside Windows, so they are turned into the system's separator.</summary>
+    ''' <summary>An image file; Active is False when it cannot be read.</summary>
     Public Class CBmp
         Private m_bmp As Bitmap
 
-        Private Shared Function SystemPath(ByVal filename As String) As String
-            Return filename.Replace("\"c, Path.DirectorySeparatorChar)
-        End Function
-
         Public Sub New(ByVal filename As String)
             Try
-                Using img As Image = Image.FromFile(SystemPath(filename))
+                Using img As Image = Image.FromFile(filename)
                     m_bmp = New Bitmap(img)
                 End Using
             Catch
@@ -43,7 +37,7 @@ Namespace LMUtilRes10
         End Property
 
         Public Sub Export(ByVal filename As String, ByVal format As ImageFormat)
-            m_bmp.Save(SystemPath(filename), format)
+            m_bmp.Save(filename, format)
         End Sub
     End Class
 
