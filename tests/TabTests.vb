@@ -30,6 +30,14 @@ Public Class TabTests
         Return e.Cancel
     End Function
 
+    ''' <summary>The tab on a new blog with one article, selected.</summary>
+    Private Shared Function TabWithArticle(ByVal site As Site) As TabBlogViewerElement
+        Dim tab = site.Tab()
+        Site.Run(tab, "ButNew_Click")
+        Site.Run(tab, "ButAddArticle_Click")
+        Return tab
+    End Function
+
     Private Shared Function Month() As String
         Return Date.Now.ToString("MM yyyy")
     End Function
@@ -97,9 +105,7 @@ Public Class TabTests
     <Fact>
     Public Sub ArticlesAreAddedUnderTheMonthAndDeletedWithTheirMonthWhenEmptied()
         Using site As New Site
-            Dim tab = site.Tab()
-            Site.Run(tab, "ButNew_Click")
-            Site.Run(tab, "ButAddArticle_Click")
+            Dim tab = TabWithArticle(site)
             Site.Run(tab, "ButAddArticle_Click")
             Dim months = Tree(tab).Nodes
             Assert.Equal(Month(), months(0).Text)
@@ -128,9 +134,7 @@ Public Class TabTests
     <Fact>
     Public Sub ArticleFieldsGoIntoItsItemAndComeBackFromIt()
         Using site As New Site
-            Dim tab = site.Tab()
-            Site.Run(tab, "ButNew_Click")
-            Site.Run(tab, "ButAddArticle_Click")
+            Dim tab = TabWithArticle(site)
             Dim article = Tree(tab).Nodes(0).Nodes(0)
             Site.Find(Of TextBox)(tab, "tbItemTitle").Text = "Title"
             Editor(tab).Text = "<b>Text</b>"
@@ -159,9 +163,7 @@ Public Class TabTests
     <Fact>
     Public Sub ThumbnailSizeIsFittedInto120By90()
         Using site As New Site
-            Dim tab = site.Tab()
-            Site.Run(tab, "ButNew_Click")
-            Site.Run(tab, "ButAddArticle_Click")
+            Dim tab = TabWithArticle(site)
             Dim node = CType(Tree(tab).Nodes(0).Nodes(0).Tag, XmlNode)
             For Each size In {"300x400:68x90", "60x30:120x60", "0x0:120x90"}
                 Dim wh = size.Split(":"c)(0).Split("x"c)
