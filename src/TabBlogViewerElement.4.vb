@@ -89,7 +89,7 @@ Partial Public Class TabBlogViewerElement
         ComboBlog.EndUpdate()
         ' As in the constructor: articles need at least one blog file.
         ButAddArticle.Enabled = ComboBlog.Items.Count > 0
-        ButDeleteArticle.Enabled = ButAddArticle.Enabled
+        ButDeleteArticle.Enabled = ComboBlog.Items.Count > 0
 
         ' If the index changes, this raises SelectedIndexChanged and runs the switch logic again.
         ComboBlog.SelectedItem = m_blogviewer.m_blogname

@@ -87,6 +87,19 @@ Public Class TabTests
     End Sub
 
     <Fact>
+    Public Sub ArticlesCanBeAddedAndDeletedOnceABlogIsPicked()
+        Using site As New Site
+            site.Write("news.blog", String.Format(Blog, 10, "False"))
+            Dim tab = site.Tab()
+            Site.Run(tab, "Timer1_Tick")
+            Site.Find(Of ComboBox)(tab, "ComboBlog").SelectedItem = "news"
+            Site.Run(tab, "Timer1_Tick")
+            Assert.True(Site.Find(Of Button)(tab, "ButAddArticle").Enabled)
+            Assert.True(Site.Find(Of Button)(tab, "ButDeleteArticle").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BlogNameDialogRefusesAnEmptyNameAndCharactersOutsideTheAllowedOnes()
         Using site As New Site
             Dim dialog As New FormBlogName(site.Tab())
