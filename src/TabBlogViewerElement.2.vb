@@ -178,6 +178,10 @@ Partial Public Class TabBlogViewerElement
             ' box.
             If (TextComment.Text = "") Then
 
+                ' Refused once per edit: the prompt takes the focus, and under Mono the focus comes
+                ' back and leaves again when the prompt closes, each time raising LostFocus.
+                If (Not TextComment.Modified) Then Exit Sub
+                TextComment.Modified = False
                 result = MsgBox(m_ResMan.GetString("RES_BADTEXTCOMMENT"), _
                                  MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, _
                                  m_ResMan.GetString("RES_ERROR"))
@@ -229,6 +233,10 @@ Partial Public Class TabBlogViewerElement
             ' box.
             If (TextMailto.Text = "") Then
 
+                ' Refused once per edit: the prompt takes the focus, and under Mono the focus comes
+                ' back and leaves again when the prompt closes, each time raising LostFocus.
+                If (Not TextMailto.Modified) Then Exit Sub
+                TextMailto.Modified = False
                 result = MsgBox(m_ResMan.GetString("RES_BADMAILTO"), _
                                  MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.OkCancel Or MsgBoxStyle.Question, _
                                  m_ResMan.GetString("RES_ERROR"))

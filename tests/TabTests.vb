@@ -260,6 +260,7 @@ Public Class TabTests
             Assert.Equal("Read on", site.View.m_textcomment)
             Assert.Equal(3, site.Kernel.UndoEntries.Count)
             Site.Find(Of TextBox)(tab, "TextComment").Text = ""
+            Site.Find(Of TextBox)(tab, "TextComment").Modified = True
             site.Answer(DialogResult.Cancel)
             Site.Run(tab, "TextComment_LostFocus")
             Assert.Equal("Read on", site.View.m_textcomment)
