@@ -84,9 +84,14 @@ Module Program
             MessageBox.Show("No settings have been saved yet.")
             Return
         End If
+        ' As a host showing the element anew: the open blog is saved, and the tab is built again
+        ' from the opened settings.
+        CType(ElementPage.Controls(0), TabBlogViewerElement).Finish()
         Dim fio As New KernFileIO.KernFileIO(Path.Combine(Site, "BlogViewer1.element"), False)
         If Not View.Load(fio) Then MessageBox.Show("The settings could not be read.")
         fio.Close()
+        View.Destroy()
+        View.ShowTabElement(ElementPage)
         Redraw()
     End Sub
 

@@ -62,7 +62,6 @@ Namespace KernelManageObject
         End Function
 
         Public Overridable Sub Destroy()
-            m_privateobjectwrp = Nothing
         End Sub
 
         Public Overridable Sub ShowTabElement(ByVal tab As TabPage)
