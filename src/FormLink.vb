@@ -49,8 +49,8 @@ Public Class FormLink
         ' rejected.
         m_formparent.m_path_link = DirectoryInfoLink.DirectoryName
         m_dir_blogviewer = New FileInfo(m_formparent.m_filename)
-        pos = InStr(DirectoryInfoLink.DirectoryName, m_dir_blogviewer.DirectoryName)
-        ' InStr returns 1 only when the chosen folder starts with the blog file's folder.
+        pos = InStr(DirectoryInfoLink.DirectoryName & Path.DirectorySeparatorChar, m_dir_blogviewer.DirectoryName & Path.DirectorySeparatorChar)
+        ' InStr returns 1 only when the chosen folder is the blog file's folder or lies inside it.
         If pos <> 1 Then
             MsgBox(m_formparent.m_ResMan.GetString("RES_BADLINKPATH"), MsgBoxStyle.Exclamation Or MsgBoxStyle.RetryCancel, m_formparent.m_ResMan.GetString("RES_ERROR"))
         Else

@@ -223,12 +223,16 @@ Public Class OBJBView
 
         m_kernel.FindColorInPalette(m_color_bkc_objet, ret, r, g, b, a, -1)
         If ret = 1 Then
-            graf.FillRectangle(New SolidBrush(Color.FromArgb(255, r, g, b)), xi, yi, wi, hi)
+            Using brush As New SolidBrush(Color.FromArgb(255, r, g, b))
+                graf.FillRectangle(brush, xi, yi, wi, hi)
+            End Using
         End If
 
         m_kernel.FindColorInPalette(m_color_bkc_item, ret, r, g, b, a, -1)
         If ret = 1 Then
-            graf.FillRectangle(New SolidBrush(Color.FromArgb(255, r, g, b)), xi - 1, yi + petitbordhaut, wi + 1, grandbordhaut)
+            Using brush As New SolidBrush(Color.FromArgb(255, r, g, b))
+                graf.FillRectangle(brush, xi - 1, yi + petitbordhaut, wi + 1, grandbordhaut)
+            End Using
             If m_item_border Then
                 graf.DrawRectangle(Pens.Black, xi - 1, yi + petitbordhaut, wi, grandbordhaut - 1)
             End If
@@ -237,6 +241,7 @@ Public Class OBJBView
         Dim dashpen As Pen = New Pen(Color.Black)
         dashpen.DashStyle = Drawing2D.DashStyle.Dash
         graf.DrawRectangle(dashpen, xi, yi, wi - 1, hi - 1)
+        dashpen.Dispose()
 
         Dim lfdatefont As Font = m_lfdate.CreateFont
         ' Each text line goes below the one above by the measured height of "A" plus 2 pixels. The
@@ -269,7 +274,7 @@ Public Class OBJBView
             ' below.
             Dim thumbsizeW As Integer = 30
 
-            graf.FillRectangle(New SolidBrush(Color.White), xi + wi - thumbsizeH - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeH, thumbsizeW)
+            graf.FillRectangle(Brushes.White, xi + wi - thumbsizeH - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeH, thumbsizeW)
             If m_thumbnail_border Then
                 graf.DrawRectangle(Pens.Black, xi + wi - thumbsizeH - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeH - 1, thumbsizeW - 1)
             End If
@@ -278,9 +283,13 @@ Public Class OBJBView
 
         ' The RSS marker needs both the feed file and a GenerateRSS setting in the .blog file.
         ' `And` evaluates both sides, so the .blog file is read on every draw.
-        If File.Exists(m_kernel.WebPath + m_blogname + "_brss.xml") And GetGenerateRSSInBlog() Then
+        If File.Exists(m_kernel.WebPath + New CLMUtil().ValidateNameForFTP(m_blogname, "") + "_brss.xml") And GetGenerateRSSInBlog() Then
             graf.DrawImage(m_bmpDraw, xi, yi)
         End If
+        lfdatefont.Dispose()
+        lftitlefont.Dispose()
+        lfdescriptionfont.Dispose()
+        lfcommentfont.Dispose()
     End Sub
 
     Public Overrides Sub DrawThumbnail(ByVal graf As Graphics, ByVal wi As Integer, ByVal hi As Integer)
@@ -367,6 +376,8 @@ Public Class OBJBView
                 Return True
             End If
         Catch ex As Exception
+            ' A failed read must not leave the file open with its write lock.
+            FileClose()
             Return False
         End Try
 
@@ -450,17 +461,17 @@ Public Class OBJBView
         If (m_textcomment = "") Then
             str += """"","
         Else
-            str += """" + m_textcomment + ""","
+            str += """" + m_textcomment.Replace("\", "\\").Replace("""", "\""") + ""","
         End If
 
         If m_mailto = "" Then
             str += """"","
         Else
-            str += """" + m_mailto + ""","
+            str += """" + m_mailto.Replace("\", "\\").Replace("""", "\""") + ""","
         End If
 
         '<RSSFILE>
-        Dim strXMLfile As String = m_kernel.WebPath + m_blogname + "_brss.xml"
+        Dim strXMLfile As String = m_kernel.WebPath + New CLMUtil().ValidateNameForFTP(m_blogname, "") + "_brss.xml"
         ' The RSS flag uses the same two tests as the preview marker, so the editor and the export
         ' agree.
         Dim _generateRSSInBlog = GetGenerateRSSInBlog()
@@ -520,13 +531,13 @@ Public Class OBJBView
         m_color_bkc_objet = orig.m_color_bkc_objet
         m_color_bkc_item = orig.m_color_bkc_item
 
-        m_lfdate = orig.m_lfdate
+        m_lfdate.fontStr = orig.m_lfdate.fontStr
         m_color_tc_date = orig.m_color_tc_date
-        m_lftitle = orig.m_lftitle
+        m_lftitle.fontStr = orig.m_lftitle.fontStr
         m_color_tc_title = orig.m_color_tc_title
-        m_lfdescription = orig.m_lfdescription
+        m_lfdescription.fontStr = orig.m_lfdescription.fontStr
         m_color_tc_description = orig.m_color_tc_description
-        m_lfcomment = orig.m_lfcomment
+        m_lfcomment.fontStr = orig.m_lfcomment.fontStr
         m_color_tc_comment = orig.m_color_tc_comment
 
         m_item_border = orig.m_item_border

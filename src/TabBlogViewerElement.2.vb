@@ -628,7 +628,7 @@ Partial Public Class TabBlogViewerElement
                 mybmp = New LMUtilRes10.CBmp(pathimage)
 
                 'change extension .jpg to the file
-                imagetarget = Mid(imagetarget, 1, imagetarget.Length - 3) & "jpg"
+                imagetarget = Path.ChangeExtension(imagetarget, ".jpg")
 
                 mybmp.Export(imagetarget, System.Drawing.Imaging.ImageFormat.Jpeg)
 
@@ -682,7 +682,7 @@ Partial Public Class TabBlogViewerElement
         Dim filetarget As New FileInfo(m_filename)
 
         ' Search la position du path link 
-        Dim pos As Integer = InStr(file.DirectoryName, filetarget.DirectoryName)
+        Dim pos As Integer = InStr(file.DirectoryName & Path.DirectorySeparatorChar, filetarget.DirectoryName & Path.DirectorySeparatorChar)
         If (pos <> 1) Then
 
             MsgBox(m_ResMan.GetString("RES_BADLINKPATH"))
@@ -739,7 +739,7 @@ Partial Public Class TabBlogViewerElement
                 mybmp = New LMUtilRes10.CBmp(pathimage)
 
                 'change extension .jpg to the file
-                imagetarget = Mid(imagetarget, 1, imagetarget.Length - 3) & "jpg"
+                imagetarget = Path.ChangeExtension(imagetarget, ".jpg")
 
                 mybmp.Export(imagetarget, System.Drawing.Imaging.ImageFormat.Jpeg)
 
@@ -790,6 +790,7 @@ Partial Public Class TabBlogViewerElement
         Dim refform As Form = Application.OpenForms(0)
 
         If frm.ShowDialog(refform) = Windows.Forms.DialogResult.Cancel Then
+            frm.Dispose()
             Exit Sub
         End If
 

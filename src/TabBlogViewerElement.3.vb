@@ -313,6 +313,12 @@ Partial Public Class TabBlogViewerElement
         SaveRSS()
     End Sub
 
+    ''' <summary>The text as a CDATA section; a "]]>" in it is split across two sections, so the
+    ''' text reads back whole.</summary>
+    Private Function CData(ByVal text As String) As String
+        Return "<![CDATA[" & text.Replace("]]>", "]]]]><![CDATA[>") & "]]>"
+    End Function
+
     Private Sub SaveBlog()
 
         Dim xmlstring As String
@@ -329,23 +335,23 @@ Partial Public Class TabBlogViewerElement
         xmlstring = xmlstring & "<GenerateRSS>" & CheckBoxRSS.Checked.ToString() & "</GenerateRSS>"
 
         If tbRSSTilte.Text <> "" Then
-            xmlstring = xmlstring & "<title><![CDATA[" & tbRSSTilte.Text & "]]></title>"
+            xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
         End If
 
         If tbRSSLink.Text <> "" Then
-            xmlstring = xmlstring & "<link><![CDATA[" & tbRSSLink.Text & "]]></link>"
+            xmlstring = xmlstring & "<link>" & CData(tbRSSLink.Text) & "</link>"
         End If
 
         If tbRSSDescription.Text <> "" Then
-            xmlstring = xmlstring & "<description><![CDATA[" & tbRSSDescription.Text & "]]></description>"
+            xmlstring = xmlstring & "<description>" & CData(tbRSSDescription.Text) & "</description>"
         End If
 
         If tbRSSLanguage.Text <> "" Then
-            xmlstring = xmlstring & "<language>" & tbRSSLanguage.Text & "</language>"
+            xmlstring = xmlstring & "<language>" & Security.SecurityElement.Escape(tbRSSLanguage.Text) & "</language>"
         End If
 
         If tbRSSCategory.Text <> "" Then
-            xmlstring = xmlstring & "<category><![CDATA[" & tbRSSCategory.Text & "]]></category>"
+            xmlstring = xmlstring & "<category>" & CData(tbRSSCategory.Text) & "</category>"
         End If
 
         If tbRSSTTL.Text <> "" Then
@@ -353,20 +359,20 @@ Partial Public Class TabBlogViewerElement
         End If
 
         If tbRSSCopyright.Text <> "" Then
-            xmlstring = xmlstring & "<copyright><![CDATA[" & tbRSSCopyright.Text & "]]></copyright>"
+            xmlstring = xmlstring & "<copyright>" & CData(tbRSSCopyright.Text) & "</copyright>"
         End If
 
         If tbRSSEmailEditor.Text <> "" Then
-            xmlstring = xmlstring & "<managingEditor><![CDATA[" & tbRSSEmailEditor.Text & "]]></managingEditor>"
+            xmlstring = xmlstring & "<managingEditor>" & CData(tbRSSEmailEditor.Text) & "</managingEditor>"
         End If
 
 
         If tbRSSEmailWebMaster.Text <> "" Then
-            xmlstring = xmlstring & "<webMaster><![CDATA[" & tbRSSEmailWebMaster.Text & "]]></webMaster>"
+            xmlstring = xmlstring & "<webMaster>" & CData(tbRSSEmailWebMaster.Text) & "</webMaster>"
         End If
 
         If tbRSSImageURL.Text <> "" Then
-            xmlstring = xmlstring & "<image_url><![CDATA[" & tbRSSImageURL.Text & "]]></image_url>"
+            xmlstring = xmlstring & "<image_url>" & CData(tbRSSImageURL.Text) & "</image_url>"
         End If
 
         xmlstring = xmlstring & "</rss_feed>"
@@ -380,9 +386,12 @@ Partial Public Class TabBlogViewerElement
         ' With a Nothing encoding, XmlTextWriter writes UTF-8.
         writer = New XmlTextWriter(m_filename, Nothing)
         writer.Formatting = Formatting.Indented
-        doc.Save(writer)
+        Try
+            doc.Save(writer)
+        Finally
+            writer.Close()
+        End Try
         doc = Nothing
-        writer.Close()
         writer = Nothing
     End Sub
 
@@ -425,7 +434,7 @@ Partial Public Class TabBlogViewerElement
 
         rssfilename = m_filename
         ' "_brss" is the marker LoadArchives uses to skip this file when loading months.
-        rssfilename = rssfilename.Replace(".blog", "_brss.xml")
+        rssfilename = Path.ChangeExtension(rssfilename, Nothing) & "_brss.xml"
 
         Dim fileinfod As New FileInfo(rssfilename)
 
@@ -436,23 +445,23 @@ Partial Public Class TabBlogViewerElement
         xmlstring = "<?xml version=""1.0"" encoding=""utf-8"" ?><rss version=""2.0""><channel>"
 
         If tbRSSTilte.Text <> "" Then
-            xmlstring = xmlstring & "<title><![CDATA[" & tbRSSTilte.Text & "]]></title>"
+            xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
         End If
 
         If tbRSSLink.Text <> "" Then
-            xmlstring = xmlstring & "<link><![CDATA[" & tbRSSLink.Text & "]]></link>"
+            xmlstring = xmlstring & "<link>" & CData(tbRSSLink.Text) & "</link>"
         End If
 
         If tbRSSDescription.Text <> "" Then
-            xmlstring = xmlstring & "<description><![CDATA[" & tbRSSDescription.Text & "]]></description>"
+            xmlstring = xmlstring & "<description>" & CData(tbRSSDescription.Text) & "</description>"
         End If
 
         If tbRSSLanguage.Text <> "" Then
-            xmlstring = xmlstring & "<language>" & tbRSSLanguage.Text & "</language>"
+            xmlstring = xmlstring & "<language>" & Security.SecurityElement.Escape(tbRSSLanguage.Text) & "</language>"
         End If
 
         If tbRSSCategory.Text <> "" Then
-            xmlstring = xmlstring & "<category><![CDATA[" & tbRSSCategory.Text & "]]></category>"
+            xmlstring = xmlstring & "<category>" & CData(tbRSSCategory.Text) & "</category>"
         End If
 
         If tbRSSTTL.Text <> "" Then
@@ -460,15 +469,15 @@ Partial Public Class TabBlogViewerElement
         End If
 
         If tbRSSCopyright.Text <> "" Then
-            xmlstring = xmlstring & "<copyright><![CDATA[" & tbRSSCopyright.Text & "]]></copyright>"
+            xmlstring = xmlstring & "<copyright>" & CData(tbRSSCopyright.Text) & "</copyright>"
         End If
 
         If tbRSSEmailEditor.Text <> "" Then
-            xmlstring = xmlstring & "<managingEditor><![CDATA[" & tbRSSEmailEditor.Text & "]]></managingEditor>"
+            xmlstring = xmlstring & "<managingEditor>" & CData(tbRSSEmailEditor.Text) & "</managingEditor>"
         End If
 
         If tbRSSEmailWebMaster.Text <> "" Then
-            xmlstring = xmlstring & "<webMaster><![CDATA[" & tbRSSEmailWebMaster.Text & "]]></webMaster>"
+            xmlstring = xmlstring & "<webMaster>" & CData(tbRSSEmailWebMaster.Text) & "</webMaster>"
         End If
 
         'image
@@ -476,23 +485,23 @@ Partial Public Class TabBlogViewerElement
             xmlstring = xmlstring & "<image>"
 
             If tbRSSImageURL.Text.StartsWith("http") Then
-                xmlstring = xmlstring & "<url><![CDATA[" & tbRSSImageURL.Text & "]]></url>"
+                xmlstring = xmlstring & "<url>" & CData(tbRSSImageURL.Text) & "</url>"
             Else
-                ' The image URL uses the same "./" rule as item links, relying on LoadBlog having
-                ' added the prefix.
-                xmlstring = xmlstring & "<url><![CDATA[" & tbRSSLink.Text & Mid(tbRSSImageURL.Text, 3) & "]]></url>"
+                ' The image URL uses the same "./" rule as item links; a path typed without the
+                ' prefix is joined as it is.
+                xmlstring = xmlstring & "<url>" & CData(tbRSSLink.Text & If(tbRSSImageURL.Text.StartsWith("./"), Mid(tbRSSImageURL.Text, 3), tbRSSImageURL.Text)) & "</url>"
             End If
 
             If tbRSSTilte.Text <> "" Then
-                xmlstring = xmlstring & "<title><![CDATA[" & tbRSSTilte.Text & "]]></title>"
+                xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
             End If
 
             If tbRSSLink.Text <> "" Then
-                xmlstring = xmlstring & "<link><![CDATA[" & tbRSSLink.Text & "]]></link>"
+                xmlstring = xmlstring & "<link>" & CData(tbRSSLink.Text) & "</link>"
             End If
 
             If tbRSSDescription.Text <> "" Then
-                xmlstring = xmlstring & "<description><![CDATA[" & tbRSSDescription.Text & "]]></description>"
+                xmlstring = xmlstring & "<description>" & CData(tbRSSDescription.Text) & "</description>"
             End If
 
             xmlstring = xmlstring & "</image>"
@@ -557,10 +566,10 @@ Partial Public Class TabBlogViewerElement
                     If prop1.StartsWith("http") Then
                         elementWork.InnerXml = "<![CDATA[" & prop1 & "]]>"
                     Else
-                        ' Relative links are stored as "./path", which LoadArchives enforces.
-                        ' Mid(…, 3) drops the "./", so "./a.html" becomes the channel link
-                        ' followed by "a.html".
-                        elementWork.InnerXml = "<![CDATA[" & tbRSSLink.Text & Mid(prop1, 3) & "]]>"
+                        ' Relative links are stored as "./path", which LoadArchives and leaving
+                        ' the box enforce. Mid(…, 3) drops the "./", so "./a.html" becomes the
+                        ' channel link followed by "a.html"; a link typed without it stays whole.
+                        elementWork.InnerXml = "<![CDATA[" & tbRSSLink.Text & If(prop1.StartsWith("./"), Mid(prop1, 3), prop1) & "]]>"
                     End If
                     itemelementd.AppendChild(elementWork)
                 End If
@@ -840,6 +849,7 @@ Partial Public Class TabBlogViewerElement
 
         'removing the blog extension
         basefilename = Mid(fileinfod.Name, 1, fileinfod.Name.Length - fileinfod.Extension.Length)
+        basefilename = lmutil.ValidateNameForFTP("", basefilename)
         Dim pattern As String
 
         pattern = basefilename & "_*.xml"

@@ -141,6 +141,7 @@ Partial Public Class TabBlogViewerElement
             Dim bbox As New FormBlogName(Me)
 
             If bbox.ShowDialog() = DialogResult.Cancel Then
+                bbox.Dispose()
                 Exit Sub
             End If
 

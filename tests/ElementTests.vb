@@ -107,15 +107,16 @@ Public Class ElementTests
     Public Sub RssMarkerNeedsTheFeedFileAndGenerateRssInTheBlog()
         Using site As New Site
             site.View.m_color_bkc_objet = "Color3"
-            site.View.m_blogname = "news"
+            ' The feed goes by the blog's name made valid for FTP, as the tab writes it.
+            site.View.m_blogname = "my news"
             SameColour(Color.SteelBlue, Drawn(site.View).GetPixel(8, 8))
-            Assert.False(File.Exists(site.FilePath("news.blog")))
-            site.Write("news_brss.xml", "<rss/>")
-            site.Write("news.blog", "<rss_feed><GenerateRSS>False</GenerateRSS></rss_feed>")
+            Assert.False(File.Exists(site.FilePath("my news.blog")))
+            site.Write("my_news_brss.xml", "<rss/>")
+            site.Write("my news.blog", "<rss_feed><GenerateRSS>False</GenerateRSS></rss_feed>")
             SameColour(Color.SteelBlue, Drawn(site.View).GetPixel(8, 8))
-            site.Write("news.blog", "<rss_feed><GenerateRSS>True</GenerateRSS></rss_feed>")
+            site.Write("my news.blog", "<rss_feed><GenerateRSS>True</GenerateRSS></rss_feed>")
             SameColour(Color.White, Drawn(site.View).GetPixel(8, 8))
-            File.Delete(site.FilePath("news_brss.xml"))
+            File.Delete(site.FilePath("my_news_brss.xml"))
             SameColour(Color.SteelBlue, Drawn(site.View).GetPixel(8, 8))
         End Using
     End Sub
@@ -185,6 +186,9 @@ Public Class ElementTests
             copy.Init(New CLMObject(site.Kernel, "BlogViewer2"))
             copy.CopyFrom(view)
             Assert.Equal(Lines(site, Sub(fio) view.Save(fio)), Lines(site, Sub(fio) copy.Save(fio)))
+            ' The copy's fonts are its own.
+            copy.m_lftitle.fontStr = "Sans,-10,700,0"
+            Assert.Equal("Serif,-20,400,1", view.m_lftitle.fontStr)
         End Using
     End Sub
 

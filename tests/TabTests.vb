@@ -38,6 +38,17 @@ Public Class TabTests
         Return tab
     End Function
 
+    ''' <summary>Picks a file in an open dialog as a user does: its name typed, then Open.</summary>
+    Private Shared Sub Pick(ByVal dialog As Form, ByVal file As String)
+        ' Mono's dialog fills its file list in the background; Open before that is done hangs.
+        For i = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
+        dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
+    End Sub
+
     Private Shared Function Month() As String
         Return Date.Now.ToString("MM yyyy")
     End Function
@@ -185,6 +196,17 @@ Public Class TabTests
                 Site.Run(tab, "UpdateWHThumbnail", file)
                 Assert.Equal(size.Split(":"c)(1), node.SelectSingleNode("thumbnailW").InnerText & "x" & node.SelectSingleNode("thumbnailH").InnerText)
             Next
+
+            ' A picked image of another format becomes a JPEG beside the blog, as the thumbnail and
+            ' as the feed's image, whatever the length of its extension.
+            Directory.CreateDirectory(site.FilePath("img"))
+            Call New Bitmap(60, 30).Save(Path.Combine(site.FilePath("img"), "p.tiff"))
+            For Each button In {"ButItemThumbnail:tbItemThumbnail", "ButRSSImageURL:tbRSSImageURL"}
+                site.Answer(DialogResult.OK, Sub(f) Pick(f, Path.Combine(site.FilePath("img"), "p.tiff")))
+                Site.Run(tab, button.Split(":"c)(0) & "_Click")
+                Assert.Equal("./p.jpg", Site.Find(Of TextBox)(tab, button.Split(":"c)(1)).Text)
+            Next
+            Assert.True(File.Exists(site.FilePath("p.jpg")))
         End Using
     End Sub
 
@@ -271,12 +293,19 @@ Public Class TabTests
     <Fact>
     Public Sub SavingWritesTheBlogItsMonthsAndAFeedOfTheNewestItems()
         Using site As New Site
-            site.Write("news.blog", String.Format(Blog, 2, "True"))
+            ' The archives and the feed of a blog go by its name made valid for FTP.
+            site.Write("my news.blog", String.Format(Blog, 2, "True"))
             site.Write("other.blog", String.Format(Blog, 10, "False"))
-            Archive(site, "news_03_2025.xml", Item("C", "./c.html", "Fri, 07 Mar 2025 10:00:00 GMT"), Item("B", "http://b/", "Thu, 06 Mar 2025 10:00:00 GMT"))
-            Archive(site, "news_11_2024.xml", Item("A", "", "Mon, 04 Nov 2024 10:00:00 GMT"))
-            site.View.m_blogname = "news"
+            Archive(site, "my_news_03_2025.xml", Item("C", "./c.html", "Fri, 07 Mar 2025 10:00:00 GMT"), Item("B", "http://b/", "Thu, 06 Mar 2025 10:00:00 GMT"))
+            Archive(site, "my_news_11_2024.xml", Item("A", "", "Mon, 04 Nov 2024 10:00:00 GMT"))
+            site.View.m_blogname = "my news"
             Dim tab = site.Tab()
+            ' Texts as typed, the boxes not yet left.
+            Tree(tab).SelectedNode = Tree(tab).Nodes(0).Nodes(0)
+            Site.Find(Of TextBox)(tab, "tbItemLink").Text = "c.html"
+            Site.Find(Of TextBox)(tab, "tbRSSImageURL").Text = "logo.png"
+            Site.Find(Of TextBox)(tab, "tbRSSTilte").Text = "A ]]> B"
+            Site.Find(Of TextBox)(tab, "tbRSSLanguage").Text = "en & fr"
             Tree(tab).SelectedNode = Tree(tab).Nodes(1)
             site.Answer(DialogResult.Yes)
             Site.Run(tab, "ButDeleteArticle_Click")
@@ -285,21 +314,23 @@ Public Class TabTests
             site.Answer(DialogResult.Yes)
             Site.Find(Of ComboBox)(tab, "ComboBlog").SelectedItem = "other"
             Assert.Equal(2, site.Prompts)
-            Assert.False(File.Exists(site.FilePath("news_11_2024.xml")))
-            Assert.True(File.Exists(site.FilePath("news_03_2025.xml")))
+            Assert.False(File.Exists(site.FilePath("my_news_11_2024.xml")))
+            Assert.True(File.Exists(site.FilePath("my_news_03_2025.xml")))
             Dim feed As New XmlDocument
-            feed.Load(site.FilePath("news_brss.xml"))
+            feed.Load(site.FilePath("my_news_brss.xml"))
             Assert.Equal({"http://my.site/c.html", "http://b/"}, feed.SelectNodes("//item/link").Cast(Of XmlNode)().Select(Function(n) n.InnerText).ToArray())
+            Assert.Equal({"http://my.site/logo.png", "A ]]> B", "en & fr"}, {"//image/url", "/rss/channel/title", "//language"}.Select(Function(x) feed.SelectSingleNode(x).InnerText).ToArray())
 
-            site.Write("news_brss.xml", "<rss/>")
-            Site.Find(Of ComboBox)(tab, "ComboBlog").SelectedItem = "news"
+            site.Write("my_news_brss.xml", "<rss/>")
+            Site.Find(Of ComboBox)(tab, "ComboBlog").SelectedItem = "my news"
+            Assert.Equal("A ]]> B", Site.Find(Of TextBox)(tab, "tbRSSTilte").Text)
             Site.Run(tab, "ButAddArticle_Click")
             tab.Finish()
-            Assert.NotEqual("<rss/>", site.Read("news_brss.xml"))
-            Assert.True(File.Exists(site.FilePath("news_" & Month().Replace(" ", "_") & ".xml")))
-            feed.Load(site.FilePath("news_brss.xml"))
+            Assert.NotEqual("<rss/>", site.Read("my_news_brss.xml"))
+            Assert.True(File.Exists(site.FilePath("my_news_" & Month().Replace(" ", "_") & ".xml")))
+            feed.Load(site.FilePath("my_news_brss.xml"))
             Assert.Equal(2, feed.SelectNodes("//item").Count)
-            Assert.Contains("<GenerateRSS>True</GenerateRSS>", site.Read("news.blog"))
+            Assert.Contains("<GenerateRSS>True</GenerateRSS>", site.Read("my news.blog"))
         End Using
     End Sub
 End Class
