@@ -41,10 +41,9 @@ Public Class TabTests
     ''' <summary>Picks a file in an open dialog as a user does: its name typed, then Open.</summary>
     Private Shared Sub Pick(ByVal dialog As Form, ByVal file As String)
         ' Mono's dialog fills its file list in the background; Open before that is done hangs.
-        For i = 1 To 20
+        Do While dialog.Controls.OfType(Of ListView)().First().Items.Count = 0
             Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
+        Loop
         dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
         dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
     End Sub
