@@ -22,10 +22,10 @@ Public Class FormLink
 
 #Region "Private methods"
 
-    Private Sub ButItemLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButLink.Click
+    Private Sub ButLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButLink.Click
         Dim filter, pathfilename As String
         Dim OpenFileDialog1 As OpenFileDialog
-        Dim DirectoryInfoLink As FileInfo, m_dir_blogviewer As FileInfo
+        Dim filelink As FileInfo, fileblog As FileInfo
         Dim pos As Integer
 
         filter = "(*.htm,*.html,*.asp,*.php)|*.htm;*.html;*.asp;*.php|(*.*)|*.*"
@@ -44,12 +44,12 @@ Public Class FormLink
         OpenFileDialog1.Dispose()
         ' FileName stays empty when the dialog is cancelled, so nothing changes.
         If pathfilename = "" Then Exit Sub
-        DirectoryInfoLink = New FileInfo(pathfilename)
+        filelink = New FileInfo(pathfilename)
         ' Saved before the folder check, so the next dialog opens here even if this file is
         ' rejected.
-        m_formparent.m_path_link = DirectoryInfoLink.DirectoryName
-        m_dir_blogviewer = New FileInfo(m_formparent.m_filename)
-        pos = InStr(DirectoryInfoLink.DirectoryName & Path.DirectorySeparatorChar, m_dir_blogviewer.DirectoryName & Path.DirectorySeparatorChar)
+        m_formparent.m_path_link = filelink.DirectoryName
+        fileblog = New FileInfo(m_formparent.m_filename)
+        pos = InStr(filelink.DirectoryName & Path.DirectorySeparatorChar, fileblog.DirectoryName & Path.DirectorySeparatorChar)
         ' InStr returns 1 only when the chosen folder is the blog file's folder or lies inside it.
         If pos <> 1 Then
             MsgBox(m_formparent.m_ResMan.GetString("RES_BADLINKPATH"), MsgBoxStyle.Exclamation Or MsgBoxStyle.RetryCancel, m_formparent.m_ResMan.GetString("RES_ERROR"))
@@ -57,7 +57,7 @@ Public Class FormLink
             Dim a As String
             ' Mid is 1-based, and +2 skips the folder and its backslash. With folder C:\site (7
             ' chars), C:\site\posts\a.htm gives "posts\a.htm", stored as "./posts/a.htm".
-            a = Mid(pathfilename, m_dir_blogviewer.DirectoryName.Length + 2)
+            a = Mid(pathfilename, fileblog.DirectoryName.Length + 2)
             tbLink.Text = "./" & a.Replace("\", "/")
             Exit Sub
 

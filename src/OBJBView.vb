@@ -269,14 +269,12 @@ Public Class OBJBView
         ' depends on that colour being found in the palette.
         If ret = 1 Then
 
-            Dim thumbsizeH As Integer = 40
-            ' The box is 40 pixels wide and 30 high; the names are swapped against their use
-            ' below.
-            Dim thumbsizeW As Integer = 30
+            Dim thumbsizeW As Integer = 40
+            Dim thumbsizeH As Integer = 30
 
-            graf.FillRectangle(Brushes.White, xi + wi - thumbsizeH - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeH, thumbsizeW)
+            graf.FillRectangle(Brushes.White, xi + wi - thumbsizeW - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeW, thumbsizeH)
             If m_thumbnail_border Then
-                graf.DrawRectangle(Pens.Black, xi + wi - thumbsizeH - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeH - 1, thumbsizeW - 1)
+                graf.DrawRectangle(Pens.Black, xi + wi - thumbsizeW - 5, yi + petitbordhaut + 2 + ypos1 + 2, thumbsizeW - 1, thumbsizeH - 1)
             End If
 
         End If

@@ -53,7 +53,7 @@ Partial Class TabBlogViewerElement
     Friend WithEvents tbRSSLink As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents tbRSSMaxEntries As System.Windows.Forms.TextBox
-    Friend WithEvents tbRSSTilte As System.Windows.Forms.TextBox
+    Friend WithEvents tbRSSTitle As System.Windows.Forms.TextBox
     Friend WithEvents tbRSSEmailWebMaster As System.Windows.Forms.TextBox
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Friend WithEvents Label22 As System.Windows.Forms.Label

@@ -10,7 +10,7 @@ Partial Public Class TabBlogViewerElement
     ''' </summary>
     Private Sub CleanRSS()
         CheckBoxRSS.Checked = False
-        tbRSSTilte.Text = ""
+        tbRSSTitle.Text = ""
         tbRSSLink.Text = "http://your_web_site.com/"
         tbRSSDescription.Text = ""
         tbRSSMaxEntries.Text = "10"
@@ -23,7 +23,7 @@ Partial Public Class TabBlogViewerElement
         tbRSSEmailWebMaster.Text = ""
     End Sub
 
-    Private Sub InsertNodeInTreview(ByRef treeview As TreeView, nodetoinsert As TreeNode)
+    Private Sub InsertNodeInTreeView(ByRef treeview As TreeView, nodetoinsert As TreeNode)
         Dim i As Integer, j As Integer
         ' Node text is "MM yyyy": the month in characters 1-2 and the year in characters 4-7.
         ' Non-numeric text makes CInt throw.
@@ -219,7 +219,7 @@ Partial Public Class TabBlogViewerElement
             MyBase.WndProc(m)
         End Sub
     End Class
-    Private Sub SC_PenelTE_CallBackProc(ByRef m As System.Windows.Forms.Message) Handles SC_PanelTE.CallBackProc
+    Private Sub SC_PanelTE_CallBackProc(ByRef m As System.Windows.Forms.Message) Handles SC_PanelTE.CallBackProc
         Const WM_GETDLGCODE As Integer = &H87
         Select Case m.Msg
             Case WM_GETDLGCODE

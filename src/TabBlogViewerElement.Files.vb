@@ -334,8 +334,8 @@ Partial Public Class TabBlogViewerElement
         ' Boolean.ToString gives "True" or "False". LoadBlog matches "True" exactly.
         xmlstring = xmlstring & "<GenerateRSS>" & CheckBoxRSS.Checked.ToString() & "</GenerateRSS>"
 
-        If tbRSSTilte.Text <> "" Then
-            xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
+        If tbRSSTitle.Text <> "" Then
+            xmlstring = xmlstring & "<title>" & CData(tbRSSTitle.Text) & "</title>"
         End If
 
         If tbRSSLink.Text <> "" Then
@@ -444,8 +444,8 @@ Partial Public Class TabBlogViewerElement
 
         xmlstring = "<?xml version=""1.0"" encoding=""utf-8"" ?><rss version=""2.0""><channel>"
 
-        If tbRSSTilte.Text <> "" Then
-            xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
+        If tbRSSTitle.Text <> "" Then
+            xmlstring = xmlstring & "<title>" & CData(tbRSSTitle.Text) & "</title>"
         End If
 
         If tbRSSLink.Text <> "" Then
@@ -492,8 +492,8 @@ Partial Public Class TabBlogViewerElement
                 xmlstring = xmlstring & "<url>" & CData(tbRSSLink.Text & If(tbRSSImageURL.Text.StartsWith("./"), Mid(tbRSSImageURL.Text, 3), tbRSSImageURL.Text)) & "</url>"
             End If
 
-            If tbRSSTilte.Text <> "" Then
-                xmlstring = xmlstring & "<title>" & CData(tbRSSTilte.Text) & "</title>"
+            If tbRSSTitle.Text <> "" Then
+                xmlstring = xmlstring & "<title>" & CData(tbRSSTitle.Text) & "</title>"
             End If
 
             If tbRSSLink.Text <> "" Then
@@ -685,7 +685,7 @@ Partial Public Class TabBlogViewerElement
         End If
 
 
-        tbRSSTilte.Text = xmlnode.SelectSingleNode("title").InnerText
+        tbRSSTitle.Text = xmlnode.SelectSingleNode("title").InnerText
         tbRSSLink.Text = xmlnode.SelectSingleNode("link").InnerText
         tbRSSDescription.Text = xmlnode.SelectSingleNode("description").InnerText
         tbRSSLanguage.Text = xmlnode.SelectSingleNode("language").InnerText
@@ -742,7 +742,7 @@ Partial Public Class TabBlogViewerElement
 
                     childNode = New TreeNode(monthname)
                     childNode.Tag = mydoc
-                    InsertNodeInTreview(TreeView1, childNode)
+                    InsertNodeInTreeView(TreeView1, childNode)
                     Dim nodes As XmlNodeList = mydoc.GetElementsByTagName("item")
 
 

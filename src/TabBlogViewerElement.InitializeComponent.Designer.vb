@@ -73,7 +73,7 @@ Partial Class TabBlogViewerElement
     Me.tbRSSLink = New System.Windows.Forms.TextBox()
     Me.Label16 = New System.Windows.Forms.Label()
     Me.tbRSSMaxEntries = New System.Windows.Forms.TextBox()
-    Me.tbRSSTilte = New System.Windows.Forms.TextBox()
+    Me.tbRSSTitle = New System.Windows.Forms.TextBox()
     Me.tbRSSEmailWebMaster = New System.Windows.Forms.TextBox()
     Me.Label17 = New System.Windows.Forms.Label()
     Me.Label22 = New System.Windows.Forms.Label()
@@ -739,7 +739,7 @@ Partial Class TabBlogViewerElement
     Me.PanelRSS.Controls.Add(Me.tbRSSLink)
     Me.PanelRSS.Controls.Add(Me.Label16)
     Me.PanelRSS.Controls.Add(Me.tbRSSMaxEntries)
-    Me.PanelRSS.Controls.Add(Me.tbRSSTilte)
+    Me.PanelRSS.Controls.Add(Me.tbRSSTitle)
     Me.PanelRSS.Controls.Add(Me.tbRSSEmailWebMaster)
     Me.PanelRSS.Controls.Add(Me.Label17)
     Me.PanelRSS.Controls.Add(Me.Label22)
@@ -865,15 +865,15 @@ Partial Class TabBlogViewerElement
     Me.tbRSSMaxEntries.Name = "tbRSSMaxEntries"
     Me.ToolTip1.SetToolTip(Me.tbRSSMaxEntries, resources.GetString("tbRSSMaxEntries.ToolTip"))
     '
-    'tbRSSTilte
+    'tbRSSTitle
     '
-    Me.tbRSSTilte.AccessibleDescription = Nothing
-    Me.tbRSSTilte.AccessibleName = Nothing
-    resources.ApplyResources(Me.tbRSSTilte, "tbRSSTilte")
-    Me.tbRSSTilte.BackgroundImage = Nothing
-    Me.tbRSSTilte.Font = Nothing
-    Me.tbRSSTilte.Name = "tbRSSTilte"
-    Me.ToolTip1.SetToolTip(Me.tbRSSTilte, resources.GetString("tbRSSTilte.ToolTip"))
+    Me.tbRSSTitle.AccessibleDescription = Nothing
+    Me.tbRSSTitle.AccessibleName = Nothing
+    resources.ApplyResources(Me.tbRSSTitle, "tbRSSTitle")
+    Me.tbRSSTitle.BackgroundImage = Nothing
+    Me.tbRSSTitle.Font = Nothing
+    Me.tbRSSTitle.Name = "tbRSSTitle"
+    Me.ToolTip1.SetToolTip(Me.tbRSSTitle, resources.GetString("tbRSSTitle.ToolTip"))
     '
     'tbRSSEmailWebMaster
     '

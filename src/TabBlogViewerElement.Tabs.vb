@@ -313,7 +313,7 @@ Partial Public Class TabBlogViewerElement
 
     End Sub
 
-    Private Sub UcLibColorTC_Commnent_SettingChanged() Handles UcLibColorTC_Comment.SettingChanged
+    Private Sub UcLibColorTC_Comment_SettingChanged() Handles UcLibColorTC_Comment.SettingChanged
 
         If (Not m_blnInitDone) Then Exit Sub
 
@@ -501,8 +501,8 @@ Partial Public Class TabBlogViewerElement
 
     End Sub
 
-    Private Sub tbRSSTilte_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-        Handles tbRSSTilte.TextChanged
+    Private Sub tbRSSTitle_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+        Handles tbRSSTitle.TextChanged
 
         m_modified = True
 

@@ -66,7 +66,7 @@ Public Class TabTests
             Assert.Equal({"news", "other"}, combo.Items.Cast(Of String)().OrderBy(Function(n) n).ToArray())
             Assert.Equal("news", combo.SelectedItem)
             Assert.True(Site.Find(Of CheckBox)(tab, "CheckBoxRSS").Checked)
-            Assert.Equal("Feed", Site.Find(Of TextBox)(tab, "tbRSSTilte").Text)
+            Assert.Equal("Feed", Site.Find(Of TextBox)(tab, "tbRSSTitle").Text)
             Dim months = Tree(tab).Nodes
             Assert.Equal({"03 2025", "11 2024"}, months.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
             Assert.Equal("07 - Spring", months(0).Nodes(0).Text)
@@ -303,7 +303,7 @@ Public Class TabTests
             Tree(tab).SelectedNode = Tree(tab).Nodes(0).Nodes(0)
             Site.Find(Of TextBox)(tab, "tbItemLink").Text = "c.html"
             Site.Find(Of TextBox)(tab, "tbRSSImageURL").Text = "logo.png"
-            Site.Find(Of TextBox)(tab, "tbRSSTilte").Text = "A ]]> B"
+            Site.Find(Of TextBox)(tab, "tbRSSTitle").Text = "A ]]> B"
             Site.Find(Of TextBox)(tab, "tbRSSLanguage").Text = "en & fr"
             Tree(tab).SelectedNode = Tree(tab).Nodes(1)
             site.Answer(DialogResult.Yes)
@@ -322,7 +322,7 @@ Public Class TabTests
 
             site.Write("my_news_brss.xml", "<rss/>")
             Site.Find(Of ComboBox)(tab, "ComboBlog").SelectedItem = "my news"
-            Assert.Equal("A ]]> B", Site.Find(Of TextBox)(tab, "tbRSSTilte").Text)
+            Assert.Equal("A ]]> B", Site.Find(Of TextBox)(tab, "tbRSSTitle").Text)
             Site.Run(tab, "ButAddArticle_Click")
             tab.Finish()
             Assert.NotEqual("<rss/>", site.Read("my_news_brss.xml"))
