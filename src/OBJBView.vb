@@ -398,10 +398,7 @@ Public Class OBJBView
         If m_blogname = "" Then
             str += """"","
         Else
-            Dim tmpUtil As CLMUtil = New CLMUtil
-            Dim buf As String = m_blogname
-            buf = tmpUtil.ValidateNameForFTP(buf, "")
-            str += """" + buf + ""","
+            str += """" + New CLMUtil().ValidateNameForFTP(m_blogname, "") + ""","
         End If
 
         m_kernel.FindColorInPalette(m_color_bkc_item, ret, r, g, b, a, -1)
@@ -472,8 +469,7 @@ Public Class OBJBView
         Dim strXMLfile As String = m_kernel.WebPath + New CLMUtil().ValidateNameForFTP(m_blogname, "") + "_brss.xml"
         ' The RSS flag uses the same two tests as the preview marker, so the editor and the export
         ' agree.
-        Dim _generateRSSInBlog = GetGenerateRSSInBlog()
-        If (File.Exists(strXMLfile) And _generateRSSInBlog) Then
+        If (File.Exists(strXMLfile) And GetGenerateRSSInBlog()) Then
             str += "1,"
         Else
             str += "0,"

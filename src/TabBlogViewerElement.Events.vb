@@ -67,7 +67,7 @@ Partial Public Class TabBlogViewerElement
 
         Dim d As IO.FileInfo
         Dim f As String
-        Dim files() As String = System.IO.Directory.GetFiles(CType(m_kernel, LMHypKernelWrp10.ILMKernel).WebPath, "*.blog")
+        Dim files() As String = System.IO.Directory.GetFiles(m_kernel.WebPath, "*.blog")
 
         ' The list is rebuilt only when the number of .blog files changes. A rename that keeps the
         ' count leaves the combo stale.
@@ -114,7 +114,7 @@ Partial Public Class TabBlogViewerElement
         CleanAll()
 
         If m_blogviewer.m_blogname <> "" Then
-            LoadFiles(CType(m_kernel, LMHypKernelWrp10.ILMKernel).WebPath & m_blogviewer.m_blogname & ".blog")
+            LoadFiles(m_kernel.WebPath & m_blogviewer.m_blogname & ".blog")
         End If
 
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class TabBlogViewerElement
 
         m_blogviewer.m_blogname = blogname
 
-        m_filename = CType(m_kernel, LMHypKernelWrp10.ILMKernel).WebPath & blogname & ".blog"
+        m_filename = m_kernel.WebPath & blogname & ".blog"
         ' An existing file is reused, not overwritten.
         If IO.File.Exists(m_filename) = False Then
             Dim txtfile As IO.StreamWriter = IO.File.CreateText(m_filename)

@@ -11,11 +11,10 @@ Partial Public Class TabBlogViewerElement
     ''' Nothing. LoadArchives and ButAddArticle guarantee all seven fields. The empty replacement is
     ''' appended, so it moves to the end of the item.
     ''' </summary>
-    Private Function ClearXMLNode(ByVal node As XmlNode, ByVal field As String)
+    Private Sub ClearXMLNode(ByVal node As XmlNode, ByVal field As String)
         node.RemoveChild(node.SelectSingleNode(field))
-        Dim NewElement = node.OwnerDocument.CreateElement(field)
-        node.AppendChild(NewElement)
-    End Function
+        node.AppendChild(node.OwnerDocument.CreateElement(field))
+    End Sub
 
     Private Sub UpdateWHThumbnail(ByVal filename As String)
         If (m_currenttreenode Is Nothing) Then
@@ -147,7 +146,6 @@ Partial Public Class TabBlogViewerElement
 
         Dim day, month
         Dim year As Integer
-        Dim date1 As New Date
 
         month = Date.Now.Month
 
@@ -404,9 +402,6 @@ Partial Public Class TabBlogViewerElement
         basefilename = Mid(fileinfod.Name, 1, fileinfod.Name.Length - fileinfod.Extension.Length)
         basefilename = lmutil.ValidateNameForFTP("", basefilename)
 
-        Dim pattern As String
-
-        pattern = basefilename & "_*.xml"
         Dim node As TreeNode
         For Each node In TreeView1.Nodes
             Dim doc As XmlDocument

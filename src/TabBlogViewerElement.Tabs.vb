@@ -34,9 +34,6 @@ Partial Public Class TabBlogViewerElement
                 ButItemThumbnail.Enabled = False
                 ButRSSImageURL.Enabled = False
             Else
-                Dim shortname As String
-                Dim file As New FileInfo(m_filename2)
-                shortname = Mid(file.Name, 1, file.Name.Length - file.Extension.Length)
                 ButItemLink.Enabled = True
                 ButItemThumbnail.Enabled = True
                 ButRSSImageURL.Enabled = True
@@ -48,13 +45,13 @@ Partial Public Class TabBlogViewerElement
     ''' Assignments before Init completes are ignored, so text set while filling the tab does not
     ''' mark the content as changed.
     ''' </summary>
-    Private Property m_modified() As String
+    Private Property m_modified() As Boolean
         Get
-            Return CStr(m_modified2)
+            Return m_modified2
         End Get
-        Set(ByVal value As String)
+        Set(ByVal value As Boolean)
             If (Not m_blnInitDone) Then Exit Property
-            m_modified2 = CBool(value)
+            m_modified2 = value
         End Set
     End Property
 
@@ -800,7 +797,7 @@ Partial Public Class TabBlogViewerElement
         If text_link <> "" Then
             ' The link is quoted again before it goes back to the editor; an empty link is passed
             ' on unquoted.
-            text_link = Chr(34) & text_link & Chr(34)
+            text_link = ControlChars.Quote & text_link & ControlChars.Quote
         End If
 
         m_te.SetLink(text_link)
