@@ -188,24 +188,27 @@ Public Class TabTests
         Using site As New Site
             Dim tab = TabWithArticle(site)
             Dim node = CType(Tree(tab).Nodes(0).Nodes(0).Tag, XmlNode)
+            ' The images lie outside the blog's folder, where the picker opens: Mono's file dialog
+            ' makes thumbnails of the images it lists, and closing it meanwhile can hang.
+            Directory.CreateDirectory(site.FilePath("img"))
             For Each size In {"300x400:68x90", "60x30:120x60", "0x0:120x90"}
                 Dim wh = size.Split(":"c)(0).Split("x"c)
-                Dim file = site.FilePath("t" & wh(0) & ".png")
-                If wh(0) = "0" Then site.Write("t0.png", "not an image") Else Call New Bitmap(CInt(wh(0)), CInt(wh(1))).Save(file)
+                Dim file = Path.Combine(site.FilePath("img"), "t" & wh(0) & ".png")
+                If wh(0) = "0" Then IO.File.WriteAllText(file, "not an image") Else Call New Bitmap(CInt(wh(0)), CInt(wh(1))).Save(file)
                 Site.Run(tab, "UpdateWHThumbnail", file)
                 Assert.Equal(size.Split(":"c)(1), node.SelectSingleNode("thumbnailW").InnerText & "x" & node.SelectSingleNode("thumbnailH").InnerText)
             Next
 
             ' A picked image of another format becomes a JPEG beside the blog, as the thumbnail and
             ' as the feed's image, whatever the length of its extension.
-            Directory.CreateDirectory(site.FilePath("img"))
             Call New Bitmap(60, 30).Save(Path.Combine(site.FilePath("img"), "p.tiff"))
             For Each button In {"ButItemThumbnail:tbItemThumbnail", "ButRSSImageURL:tbRSSImageURL"}
+                File.Delete(site.FilePath("p.jpg"))
                 site.Answer(DialogResult.OK, Sub(f) Pick(f, Path.Combine(site.FilePath("img"), "p.tiff")))
                 Site.Run(tab, button.Split(":"c)(0) & "_Click")
                 Assert.Equal("./p.jpg", Site.Find(Of TextBox)(tab, button.Split(":"c)(1)).Text)
+                Assert.True(File.Exists(site.FilePath("p.jpg")))
             Next
-            Assert.True(File.Exists(site.FilePath("p.jpg")))
         End Using
     End Sub
 
